@@ -7,7 +7,7 @@ Module EcoFileConvert
     ' date, which the file name carries, and becomes "hh:mm,value".
     ' Returns 0 when converted, -1 when the file does not exist, -2 when its .BAK already exists
     ' (converted before; nothing is touched), -3 when a record is not of the file's own day or
-    ' the file can't be read or written (the file stays as it was and no .BAK is left).
+    ' the file can't be read or written (the file stays as it was and no .BAK is written).
     Public Function DoConvertEcoFile(ByVal WRK_YYYY As Integer, ByVal WRK_MM As Integer, ByVal WRK_DD As Integer, _
                                      ByVal WRK_CHNo As Integer, ByVal bMakeBackup As Boolean) As Integer
 
@@ -17,7 +17,6 @@ Module EcoFileConvert
         Dim WRK_BakFile As String = IO.Path.Combine(WRK_Dir, WRK_Name & ".BAK")
         Dim WRK_Date As String = WRK_YYYY.ToString("0000") & "/" & WRK_MM.ToString("00") & "/" & WRK_DD.ToString("00") & " "
         Dim WRK_Lines() As String
-        Dim bBackupDone As Boolean = False
         Dim i4_Line As Integer
 
         If Not IO.File.Exists(WRK_EcoFile) Then
@@ -37,20 +36,19 @@ Module EcoFileConvert
                 WRK_Lines(i4_Line) = WRK_Lines(i4_Line).Substring(WRK_Date.Length)
             Next i4_Line
 
+            ' Opened for writing first, so that a file that can't be written keeps its text and
+            ' gets no .BAK.
+            IO.File.Open(WRK_EcoFile, IO.FileMode.Open, IO.FileAccess.ReadWrite).Dispose()
+
             'バックアップ
             If bMakeBackup Then
                 IO.File.Copy(WRK_EcoFile, WRK_BakFile)
-                bBackupDone = True
             End If
 
             '書込
             IO.File.WriteAllLines(WRK_EcoFile, WRK_Lines)
 
         Catch ex As Exception
-            ' A file that could not be written keeps no .BAK, so a later run tries it again.
-            If bBackupDone Then
-                IO.File.Delete(WRK_BakFile)
-            End If
             Return -3
         End Try
 
