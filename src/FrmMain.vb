@@ -40,8 +40,7 @@ Public Class FrmMain
                 LastDD = KSPBAS1.KSPDaysInMonth(WRK_YYYY, WRK_MM)
                 For WRK_DD = 1 To LastDD
 
-                    Dim sMsgData As String = "処理中: CH" & WRK_CHNo.ToString("00") & ":" & WRK_YYYY.ToString("0000") & "/" & WRK_MM.ToString("00") & "/" & WRK_DD.ToString("00")
-                    lblMsg.Text = sMsgData
+                    lblMsg.Text = "処理中: CH" & WRK_CHNo.ToString("00") & ":" & WRK_YYYY.ToString("0000") & "/" & WRK_MM.ToString("00") & "/" & WRK_DD.ToString("00")
                     ' Refresh forces a repaint while the loop keeps the UI thread busy; without it
                     ' the label would not update until the whole run ends.
                     lblMsg.Refresh()
@@ -76,7 +75,6 @@ Public Class FrmMain
         Next WRK_CHNo
 
         '表示
-        sMsg = ""
         sMsg = "全体数=" & i4_DoCNT.ToString() & _
         vbNewLine & "処理OK数=" & i4_OKCNT.ToString() & _
         vbNewLine & "ファイルなし数=" & i4_NFCNT.ToString() & _
@@ -253,10 +251,7 @@ Public Class FrmMain
     End Sub
 
     Private Sub btnSubmit_Click(sender As System.Object, e As System.EventArgs) Handles btnSubmit.Click
-        Dim sts As Integer
-
-        sts = DoGetScreen()
-        If (sts <> 0) Then
+        If (DoGetScreen() <> 0) Then
             Exit Sub
         End If
 
