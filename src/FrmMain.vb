@@ -199,11 +199,7 @@ Public Class FrmMain
 
         Else
 
-            ' DoGetScreen still holds -1 here, so an unchecked box always shows the message and
-            ' returns -1.
-            If (DoGetScreen <> 0) Then
-                Call DoErrMsg0()
-            End If
+            Call DoErrMsg0()
         End If
 
     End Function
